@@ -199,11 +199,13 @@ Public Class Form1
                     ' Stops at the first short row; rows read before it stay in the tables.
                     If array1.Length < 14 Then
                         MessageBox.Show("Not a valid data file created with" + vbCrLf + "the ""PSR Style Database"" application.", "Data File Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        oneFileStream.Close()
                         Exit Sub
                     End If
                 ElseIf RadioButton2.Checked Then
                     If array1.Length < 25 Then
                         MessageBox.Show("This search method requires data files created" + vbCrLf + "with the ""Export Style Data to CSV File"" option" + vbCrLf + "in the ""PSR Style Database"" application.", "Data File Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        oneFileStream.Close()
                         Exit Sub
                     End If
                     ' Column 4 is kept per path for the size comparison in writeList12. The first
@@ -322,8 +324,9 @@ Public Class Form1
                 examin += 1
                 ' find testbar sammenligning
                 If array1(0) = "D" Then ' filen er en dataline
-                    If array1.Length < 25 Then
+                    If array1.Length < 26 Then
                         MessageBox.Show("This search method requires data files created" + vbCrLf + "with the ""Export Style Data to CSV File"" option" + vbCrLf + "in the ""PSR Style Database"" application.", "Data File Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        oneFileStream.Close()
                         Exit Sub
                     End If
                     ' CInt throws if column 4 is not numeric.
@@ -428,6 +431,7 @@ Public Class Form1
                 If array1(0) = "D" Then
                     If array1.Length < 14 Then
                         MessageBox.Show("Not a valid data file created with" & vbCrLf & "the ""PSR Style Database"" application.", "Data File Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                        songstyle.Close()
                         Exit Sub
                     End If
                     allVal.Add(CStr(array1(2) + array1(3)))
@@ -562,8 +566,8 @@ Public Class Form1
 
     ''' <summary>
     ''' Files go to the Recycle Bin with only error dialogs shown. Rows leave the list only if
-    ''' success is True after the loop. The removal walks backwards so RemoveAt leaves the earlier
-    ''' indices in place.
+    ''' some file was deleted, and then only the selected rows whose file is gone. The removal
+    ''' walks backwards so RemoveAt leaves the earlier indices in place.
     ''' </summary>
     Private Sub deleteFilesButton(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Dim anyvar As Object
@@ -577,13 +581,13 @@ Public Class Form1
                         My.Computer.FileSystem.DeleteFile(anyvar, UIOption.OnlyErrorDialogs, RecycleOption.SendToRecycleBin)
                         success = True
                     Catch e1 As Exception
-                        success = False
+                        MessageBox.Show(e1.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
                     End Try
                 End If
             Next    'items
             If success Then
                 For j As Integer = ListBox1.Items.Count - 1 To 0 Step -1
-                    If ListBox1.GetSelected(j) Then ListBox1.Items.RemoveAt(j)
+                    If ListBox1.GetSelected(j) And Not File.Exists(ListBox1.Items(j)) Then ListBox1.Items.RemoveAt(j)
                 Next
                 StatusBar1.Text = "Delete Finished"
             End If
@@ -638,7 +642,7 @@ Public Class Form1
             StatusBar1.Text = "Destination Folder Not Selected"
         Else
             Dim delOK As Boolean = False
-            For Each anyvar In ListBox1.SelectedItems
+            For Each anyvar In New ArrayList(ListBox1.SelectedItems)
                 Dim k As Integer = ListBox1.Items.IndexOf(anyvar)
                 Dim anti As Boolean = True
                 If anyvar <> "" And anyvar <> " " Then
@@ -654,9 +658,9 @@ Public Class Form1
                     End If
                     If anti Then
                         Try
-                            ' Clears read-only on the source so the later Delete for a move does
-                            ' not fail on it.
-                            fi.Attributes = FileAttributes.Normal
+                            ' Clears read-only on the source of a move so the later Delete does not
+                            ' fail on it.
+                            If val Then fi.Attributes = FileAttributes.Normal
                             fi.CopyTo((sFolder + "\" + fi.Name), True)
                             delOK = True
                         Catch e1 As Exception

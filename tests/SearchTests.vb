@@ -46,6 +46,10 @@ Public Class SearchTests
                                                   Row("D", d, "b1.sty", "300")))
             Assert.Equal({"a1.sty|a2.sty"}, Groups(frm))
             Assert.Equal("Check Finished. 1 style files with several identical properties found.", Status(frm))
+            ' Column 25 is compared too, so a row of exactly 25 fields is refused.
+            Dim shortRow As String = String.Join("|", Row("E", d, "e1.sty").Split("|"c).Take(25))
+            Assert.Contains("Data File Error", Captions(CheckOneFile(frm, "RadioButton3", DataFile(d, shortRow))))
+            Assert.Empty(Rows(frm))
         End Using
     End Sub
 
