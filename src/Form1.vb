@@ -1,9 +1,6 @@
 Option Explicit On
 Imports System.IO
-Imports System.Threading
 Imports Microsoft.VisualBasic.FileIO
-Imports System.Runtime.InteropServices
-Imports Microsoft.Win32
 
 ''' <summary>
 ''' Main window. It reads pipe-separated catalogue exports and groups the style files that the
@@ -41,7 +38,6 @@ Public Class Form1
     Dim casm As Hashtable = New Hashtable
     Dim ots As Hashtable = New Hashtable
     Dim mdb As Hashtable = New Hashtable
-    Dim traad As System.Threading.Thread
     Dim f As Single = 1
     Dim step_f As Single
     Dim me_width, me_height As Integer
@@ -187,7 +183,6 @@ Public Class Form1
     ''' that first path, keyed by path with the name as value.
     ''' </summary>
     Private Sub readDataFile12(ByVal fil As String)
-        ' 2 Read style data files
         Dim oneFileStream As New StreamReader(fil, System.Text.Encoding.Default)
         Do While oneFileStream.Peek <> -1
             array1 = oneFileStream.ReadLine().Split(Char.Parse("|"))
@@ -210,15 +205,15 @@ Public Class Form1
                     End If
                     ' Column 4 is kept per path for the size comparison in writeList12. The first
                     ' value for a path wins.
-                    If array1(0) = "D" And Not fsize.ContainsKey(array1(2) + array1(3)) Then fsize.Add((array1(2) + array1(3)), array1(4))
+                    If array1(0) = "D" And Not fsize.ContainsKey(array1(2) + array1(3)) Then fsize.Add(array1(2) + array1(3), array1(4))
                 End If
 
                 If array1(0) = "D" Then
                     If Not all.ContainsKey(array1(1)) Then
-                        all.Add((array1(1)), (array1(2) + array1(3)))
+                        all.Add(array1(1), array1(2) + array1(3))
                     ElseIf array1(2) + array1(3) <> all(array1(1)) Then
-                        If Not dup.ContainsKey(array1(2) + array1(3)) Then dup.Add((array1(2) + array1(3)), array1(1))
-                        If Not dup.ContainsKey(all(array1(1))) Then dup.Add((all(array1(1))), array1(1))
+                        If Not dup.ContainsKey(array1(2) + array1(3)) Then dup.Add(array1(2) + array1(3), array1(1))
+                        If Not dup.ContainsKey(all(array1(1))) Then dup.Add(all(array1(1)), array1(1))
                     End If
                 End If
             End If
@@ -232,9 +227,8 @@ Public Class Form1
     ''' RadioButton2. The work grows with the square of the number of candidates.
     ''' </summary>
     Private Sub writeList12()
-        ' 3 Write duplicate list
         Dim duplis(1, dup.Count) As String
-        Dim cst, i, j, k, l, nn As Integer
+        Dim cst, i, j, l, nn As Integer
 
         For Each s1 As String In dup.Keys
             duplis(0, cst) = s1
@@ -249,7 +243,6 @@ Public Class Form1
                 ' Sleeps and repaints every 100 candidates so the window is redrawn while this
                 ' loop runs on the UI thread.
                 If i Mod 100 = 0 Then
-                    traad = System.Threading.Thread.CurrentThread
                     System.Threading.Thread.Sleep(50)
                     Me.Refresh()
                     System.Threading.Thread.Sleep(50)
@@ -277,7 +270,6 @@ Public Class Form1
             For i = 0 To dup.Count - 1
                 If i Mod 10 = 0 Then StatusBar1.Text = "Processing: Comparing duplicate #" + CStr(i)
                 If i Mod 100 = 0 Then
-                    traad = System.Threading.Thread.CurrentThread
                     System.Threading.Thread.Sleep(50)
                     Me.Refresh()
                     System.Threading.Thread.Sleep(50)
@@ -314,7 +306,6 @@ Public Class Form1
     ''' keys are candidates, and writeList3 also requires equal columns 12, 19, 22, 23, 24 and 25.
     ''' </summary>
     Private Sub readdatafile3(ByVal fil As String)
-        ' 2 Read style data files
         Dim oneFileStream As New StreamReader(fil, System.Text.Encoding.Default)
         Do While oneFileStream.Peek <> -1
             array1 = oneFileStream.ReadLine().Split(Char.Parse("|"))
@@ -332,18 +323,18 @@ Public Class Form1
                     ' CInt throws if column 4 is not numeric.
                     Dim xx As Integer = CInt(array1(4) - array1(6).Length - array1(10).Length)
                     Dim yy As String = array1(2) + array1(3)
-                    If Not partsign.ContainsKey(yy) Then partsign.Add((yy), array1(22))
-                    If Not timesign.ContainsKey(yy) Then timesign.Add((yy), array1(12))
-                    If Not timebase.ContainsKey(yy) Then timebase.Add((yy), array1(19))
-                    If Not casm.ContainsKey(yy) Then casm.Add((yy), array1(23))
-                    If Not ots.ContainsKey(yy) Then ots.Add((yy), array1(24))
-                    If Not mdb.ContainsKey(yy) Then mdb.Add((yy), array1(25))
+                    If Not partsign.ContainsKey(yy) Then partsign.Add(yy, array1(22))
+                    If Not timesign.ContainsKey(yy) Then timesign.Add(yy, array1(12))
+                    If Not timebase.ContainsKey(yy) Then timebase.Add(yy, array1(19))
+                    If Not casm.ContainsKey(yy) Then casm.Add(yy, array1(23))
+                    If Not ots.ContainsKey(yy) Then ots.Add(yy, array1(24))
+                    If Not mdb.ContainsKey(yy) Then mdb.Add(yy, array1(25))
 
                     If Not all.ContainsKey(xx) Then
-                        all.Add((xx), (array1(2) + array1(3)))
+                        all.Add(xx, array1(2) + array1(3))
                     ElseIf yy <> all(xx) Then
-                        If Not dup.ContainsKey(yy) Then dup.Add((yy), xx)
-                        If Not dup.ContainsKey(all(xx)) Then dup.Add((all(xx)), xx)
+                        If Not dup.ContainsKey(yy) Then dup.Add(yy, xx)
+                        If Not dup.ContainsKey(all(xx)) Then dup.Add(all(xx), xx)
                     End If
                 End If
             End If
@@ -356,12 +347,11 @@ Public Class Form1
     ''' order.
     ''' </summary>
     Private Sub writeList3()
-        ' 3 Write duplicate list
         Dim duplis(1, dup.Count) As String
         Dim dp(dup.Count - 1) As String
         Dim cst, i, j, k, l, nn As Integer
         For Each s1 As String In dup.Keys
-            dp(cst) = (dup(s1) & "|" & s1)
+            dp(cst) = dup(s1) & "|" & s1
             cst += 1
         Next
         Array.Sort(dp)
@@ -375,7 +365,6 @@ Public Class Form1
         For i = 0 To dup.Count - 1
             If i Mod 10 = 0 Then StatusBar1.Text = "Processing: Comparing duplicate #" + CStr(i)
             If i Mod 100 = 0 Then
-                traad = System.Threading.Thread.CurrentThread
                 System.Threading.Thread.Sleep(50)
                 Me.Refresh()
                 System.Threading.Thread.Sleep(50)
@@ -417,9 +406,9 @@ Public Class Form1
         Dim fil44, fil4 As String
         Dim test4 As String = "Main " & ListBox2.SelectedItem
         ' 65 is the code of "A", so indices 0 to 3 give the codes of "A" to "D".
-        Dim ptrTest4 As Integer = 65 + CInt(ListBox2.SelectedIndex)
+        Dim ptrTest4 As Integer = 65 + ListBox2.SelectedIndex
         Dim nPatt As Integer = ListBox3.SelectedIndex
-        Dim length4, c3 As Int64
+        Dim c3 As Int64
         Dim found4, found5 As Boolean
         Dim c2 As Integer
         Dim success As Boolean
@@ -434,7 +423,7 @@ Public Class Form1
                         songstyle.Close()
                         Exit Sub
                     End If
-                    allVal.Add(CStr(array1(2) + array1(3)))
+                    allVal.Add(array1(2) + array1(3))
                 End If
             End If
         Loop
@@ -510,10 +499,10 @@ Public Class Form1
                 ' all maps each fingerprint to the first path seen. A later, different path with
                 ' the same fingerprint puts both paths into dup.
                 If Not all.Contains(c3) Then
-                    all.Add((c3), (fil44))
+                    all.Add(c3, fil44)
                 ElseIf fil44 <> all(c3) Then
-                    If Not dup.ContainsKey(fil44) Then dup.Add((fil44), c3)
-                    If Not dup.ContainsKey(all(c3)) Then dup.Add((all(c3)), c3)
+                    If Not dup.ContainsKey(fil44) Then dup.Add(fil44, c3)
+                    If Not dup.ContainsKey(all(c3)) Then dup.Add(all(c3), c3)
                 End If
             End If
         Next
@@ -537,7 +526,6 @@ Public Class Form1
         For i As Integer = 0 To dup.Count - 1
             If i Mod 10 = 0 Then StatusBar1.Text = "Processing: Comparing duplicate #" + CStr(i)
             If i Mod 100 = 0 Then
-                traad = System.Threading.Thread.CurrentThread
                 System.Threading.Thread.Sleep(50)
                 Me.Refresh()
                 System.Threading.Thread.Sleep(50)
@@ -661,7 +649,7 @@ Public Class Form1
                             ' Clears read-only on the source of a move so the later Delete does not
                             ' fail on it.
                             If val Then fi.Attributes = FileAttributes.Normal
-                            fi.CopyTo((sFolder + "\" + fi.Name), True)
+                            fi.CopyTo(sFolder + "\" + fi.Name, True)
                             delOK = True
                         Catch e1 As Exception
                             delOK = False
@@ -783,27 +771,27 @@ Public Class Form1
     End Sub
 
     Private Sub MenuItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargeToolStripMenuItem.Click
-        f = 1 * step_f
+        f = step_f
         mainScale(f, 1)
     End Sub
 
     Private Sub MenuItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargerToolStripMenuItem.Click
-        f = 1 * step_f * step_f
+        f = step_f * step_f
         mainScale(f, 2)
     End Sub
 
     Private Sub MenuItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargestToolStripMenuItem.Click
-        f = 1 * step_f * step_f * step_f
+        f = step_f * step_f * step_f
         mainScale(f, 3)
     End Sub
 
     Private Sub EvenLargerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EvenLargerToolStripMenuItem.Click
-        f = 1 * step_f * step_f * step_f * step_f
+        f = step_f * step_f * step_f * step_f
         mainScale(f, 4)
     End Sub
 
     Private Sub SuperLargeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SuperLargeToolStripMenuItem.Click
-        f = 1 * step_f * step_f * step_f * step_f * step_f
+        f = step_f * step_f * step_f * step_f * step_f
         mainScale(f, 5)
     End Sub
 
