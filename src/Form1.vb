@@ -719,7 +719,7 @@ Public Class Form1
     ''' <summary>
     ''' readdatafile4 reads both selections. This handler sets "A" and "50" so neither index is -1.
     ''' </summary>
-    Private Sub method4DefaultSelecions(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
+    Private Sub method4DefaultSelections(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButton4.CheckedChanged
         If RadioButton4.Checked Then
             ListBox2.SetSelected(0, True)
             ListBox3.SetSelected(4, True)
@@ -765,22 +765,22 @@ Public Class Form1
         av.ShowDialog(Me)
     End Sub
 
-    Private Sub MenuItem43_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NormalToolStripMenuItem.Click
+    Private Sub NormalToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NormalToolStripMenuItem.Click
         f = 1
         mainScale(f, 0)
     End Sub
 
-    Private Sub MenuItem44_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargeToolStripMenuItem.Click
+    Private Sub LargeToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargeToolStripMenuItem.Click
         f = step_f
         mainScale(f, 1)
     End Sub
 
-    Private Sub MenuItem45_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargerToolStripMenuItem.Click
+    Private Sub LargerToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargerToolStripMenuItem.Click
         f = step_f * step_f
         mainScale(f, 2)
     End Sub
 
-    Private Sub MenuItem46_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargestToolStripMenuItem.Click
+    Private Sub LargestToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LargestToolStripMenuItem.Click
         f = step_f * step_f * step_f
         mainScale(f, 3)
     End Sub
