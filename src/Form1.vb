@@ -398,128 +398,128 @@ Public Class Form1
     ''' <summary>
     ''' First reads the data rows to collect paths. Then it scans each file's bytes for "Main " plus
     ''' the letter chosen in ListBox2 and sums the bytes below 128 that follow into a fingerprint,
-    ''' c3. Files that cannot be opened are skipped without notice.
+    ''' fingerprint. Files that cannot be opened are skipped without notice.
     ''' </summary>
     Private Sub readdatafile4(ByVal fil As String)
-        Dim songstyle As StreamReader = New StreamReader(fil, System.Text.Encoding.Default)
-        Dim w As BinaryReader
-        Dim fil44, fil4 As String
-        Dim test4 As String = "Main " & ListBox2.SelectedItem
+        Dim oneFileStream As StreamReader = New StreamReader(fil, System.Text.Encoding.Default)
+        Dim reader As BinaryReader
+        Dim stylePath, matched As String
+        Dim marker As String = "Main " & ListBox2.SelectedItem
         ' 65 is the code of "A", so indices 0 to 3 give the codes of "A" to "D".
-        Dim ptrTest4 As Integer = 65 + ListBox2.SelectedIndex
+        Dim letterCode As Integer = 65 + ListBox2.SelectedIndex
         Dim nPatt As Integer = ListBox3.SelectedIndex
-        Dim c3 As Int64
-        Dim found4, found5 As Boolean
-        Dim c2 As Integer
+        Dim fingerprint As Int64
+        Dim markerFound, counting As Boolean
+        Dim count As Integer
         Dim success As Boolean
-        Dim allVal As ArrayList = New ArrayList()
+        Dim paths As ArrayList = New ArrayList()
 
-        Do While songstyle.Peek <> -1
-            array1 = songstyle.ReadLine().Split(Char.Parse("|"))
+        Do While oneFileStream.Peek <> -1
+            array1 = oneFileStream.ReadLine().Split(Char.Parse("|"))
             If array1.Length > 5 Then
                 If array1(0) = "D" Then
                     If array1.Length < 14 Then
                         MessageBox.Show("Not a valid data file created with" & vbCrLf & "the ""PSR Style Database"" application.", "Data File Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
-                        songstyle.Close()
+                        oneFileStream.Close()
                         Exit Sub
                     End If
-                    allVal.Add(array1(2) + array1(3))
+                    paths.Add(array1(2) + array1(3))
                 End If
             End If
         Loop
 
-        For Each fil44 In allVal
+        For Each stylePath In paths
             If examin Mod 10 = 0 Then StatusBar1.Text = "Processing: " + CStr(examin) + " files read"
             examin += 1
 
-            Dim ff1 As FileInfo
-            ff1 = New FileInfo(fil44)
+            Dim styleFile As FileInfo
+            styleFile = New FileInfo(stylePath)
             success = False
             Try
-                w = New BinaryReader(New FileStream(fil44, System.IO.FileMode.Open, System.IO.FileAccess.Read))
+                reader = New BinaryReader(New FileStream(stylePath, System.IO.FileMode.Open, System.IO.FileAccess.Read))
                 success = True
             Catch e2 As Exception
             End Try
 
             If success Then
 
-                fil4 = ""
-                found4 = False
-                found5 = False
-                c2 = 0
-                c3 = 0
-                Dim rBase As Byte
+                matched = ""
+                markerFound = False
+                counting = False
+                count = 0
+                fingerprint = 0
+                Dim byteRead As Byte
 
-                For i As Integer = 0 To CInt(ff1.Length - 1)
-                    rBase = w.ReadByte()
+                For i As Integer = 0 To CInt(styleFile.Length - 1)
+                    byteRead = reader.ReadByte()
 
-                    ' Once the marker is complete, fil4 equals test4 and matching stops. found4
-                    ' stays True for the rest of the file.
-                    If fil4 <> test4 Then    'HVIS FIL4 <> TEST4 SÅ BUILD 1 FRA DEN VENSTRE
-                        If rBase = 77 And fil4 = "" Then    'M
-                            fil4 = fil4 + "M"
-                        ElseIf rBase = 97 And fil4 = "M" Then    'a
-                            fil4 = fil4 + "a"
-                        ElseIf rBase = 105 And fil4 = "Ma" Then    'i
-                            fil4 = fil4 + "i"
-                        ElseIf rBase = 110 And fil4 = "Mai" Then    'n
-                            fil4 = fil4 + "n"
-                        ElseIf rBase = 32 And fil4 = "Main" Then
-                            fil4 = fil4 + " "
-                        ElseIf rBase = ptrTest4 And fil4 = "Main " Then
-                            fil4 = test4
-                            found4 = True
+                    ' Once the marker is complete, matched equals marker and matching stops.
+                    ' markerFound stays True for the rest of the file.
+                    If matched <> marker Then    'HVIS matched <> marker SÅ BUILD 1 FRA DEN VENSTRE
+                        If byteRead = 77 And matched = "" Then    'M
+                            matched = matched + "M"
+                        ElseIf byteRead = 97 And matched = "M" Then    'a
+                            matched = matched + "a"
+                        ElseIf byteRead = 105 And matched = "Ma" Then    'i
+                            matched = matched + "i"
+                        ElseIf byteRead = 110 And matched = "Mai" Then    'n
+                            matched = matched + "n"
+                        ElseIf byteRead = 32 And matched = "Main" Then
+                            matched = matched + " "
+                        ElseIf byteRead = letterCode And matched = "Main " Then
+                            matched = marker
+                            markerFound = True
                         Else      'HVIS BUILD BRYDS STARTES BUILD 1 NÅ FRA FORSTEN :)
-                            fil4 = ""
+                            matched = ""
                         End If
                     End If
 
                     ' Counting starts only at the first byte from 128 to 239 after the marker;
                     ' bytes from 240 up do not start it.
-                    If found4 And rBase >= 128 And rBase < 240 Then
-                        found5 = True
+                    If markerFound And byteRead >= 128 And byteRead < 240 Then
+                        counting = True
                     End If
 
                     ' Each byte below 128 is weighted by the cube of its position, so the same
                     ' values in a different order give a different sum. Example: bytes 10 then 20
                     ' give 10*1 + 20*8 = 170, while 20 then 10 give 20 + 80 = 100.
-                    If found5 And rBase < 128 Then
-                        c2 = c2 + 1
-                        c3 = c3 + rBase * c2 * c2 * c2
+                    If counting And byteRead < 128 Then
+                        count = count + 1
+                        fingerprint = fingerprint + byteRead * count * count * count
                         ' 30 bytes per step of ListBox3. The default index 4 stops after 150
                         ' bytes.
-                        If c2 = 30 * (nPatt + 1) Then
+                        If count = 30 * (nPatt + 1) Then
                             Exit For
                         End If
                     End If
                 Next
 
-                w.Close()
+                reader.Close()
 
                 ' all maps each fingerprint to the first path seen. A later, different path with
                 ' the same fingerprint puts both paths into dup.
-                If Not all.Contains(c3) Then
-                    all.Add(c3, fil44)
-                ElseIf fil44 <> all(c3) Then
-                    If Not dup.ContainsKey(fil44) Then dup.Add(fil44, c3)
-                    If Not dup.ContainsKey(all(c3)) Then dup.Add(all(c3), c3)
+                If Not all.Contains(fingerprint) Then
+                    all.Add(fingerprint, stylePath)
+                ElseIf stylePath <> all(fingerprint) Then
+                    If Not dup.ContainsKey(stylePath) Then dup.Add(stylePath, fingerprint)
+                    If Not dup.ContainsKey(all(fingerprint)) Then dup.Add(all(fingerprint), fingerprint)
                 End If
             End If
         Next
-        songstyle.Close()
+        oneFileStream.Close()
     End Sub
 
     ''' <summary>
-    ''' uniq holds paths and fingerprints as strings. A "0" fingerprint, as when no marker or data
+    ''' duplis holds paths and fingerprints as strings. A "0" fingerprint, as when no marker or data
     ''' byte was found, is never grouped.
     ''' </summary>
     Private Sub writelist4()
-        Dim uniq(1, dup.Count) As String
-        Dim cst, anti As Integer
+        Dim duplis(1, dup.Count) As String
+        Dim cst, nn As Integer
 
         For Each s1 As String In dup.Keys
-            uniq(0, cst) = s1
-            uniq(1, cst) = dup(s1)
+            duplis(0, cst) = s1
+            duplis(1, cst) = dup(s1)
             cst += 1
         Next
 
@@ -532,24 +532,24 @@ Public Class Form1
             End If
             Dim xall As Boolean = False
             For j As Integer = i + 1 To dup.Count - 1
-                If uniq(1, i) = uniq(1, j) And uniq(1, j) <> "0" Then
-                    If Not ListBox1.Items.Contains(uniq(0, i)) Then
+                If duplis(1, i) = duplis(1, j) And duplis(1, j) <> "0" Then
+                    If Not ListBox1.Items.Contains(duplis(0, i)) Then
                         xall = True
-                        ListBox1.Items.Add(uniq(0, i))
+                        ListBox1.Items.Add(duplis(0, i))
                     End If
-                    If Not ListBox1.Items.Contains(uniq(0, j)) Then
+                    If Not ListBox1.Items.Contains(duplis(0, j)) Then
                         xall = True
-                        ListBox1.Items.Add(uniq(0, j))
+                        ListBox1.Items.Add(duplis(0, j))
                     End If
                 End If
             Next
             If xall Then ListBox1.Items.Add("")
         Next
         For l As Integer = 0 To ListBox1.Items.Count - 1
-            If ListBox1.Items(l) = "" Or ListBox1.Items(l) = " " Then anti += 1
+            If ListBox1.Items(l) = "" Or ListBox1.Items(l) = " " Then nn += 1
         Next
 
-        StatusBar1.Text = "Check Finished. " + CStr(ListBox1.Items.Count - 2 * anti) + " style files with identical first " + CStr(10 * (ListBox3.SelectedIndex + 1)) + " events in beginning of Main " & ListBox2.SelectedItem & " part found."
+        StatusBar1.Text = "Check Finished. " + CStr(ListBox1.Items.Count - 2 * nn) + " style files with identical first " + CStr(10 * (ListBox3.SelectedIndex + 1)) + " events in beginning of Main " & ListBox2.SelectedItem & " part found."
     End Sub
 
     ''' <summary>
@@ -618,10 +618,10 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' val True moves and False copies. A file is deleted only after its copy succeeded. An
+    ''' move True moves and False copies. A file is deleted only after its copy succeeded. An
     ''' existing target is overwritten only when the prompt is confirmed.
     ''' </summary>
-    Private Sub fileOperation(ByVal val As Boolean)
+    Private Sub fileOperation(ByVal move As Boolean)
         Dim i As Int32
         Dim anyvar As Object
 
@@ -632,23 +632,23 @@ Public Class Form1
             Dim delOK As Boolean = False
             For Each anyvar In New ArrayList(ListBox1.SelectedItems)
                 Dim k As Integer = ListBox1.Items.IndexOf(anyvar)
-                Dim anti As Boolean = True
+                Dim doCopy As Boolean = True
                 If anyvar <> "" And anyvar <> " " Then
                     Dim fi As FileInfo
                     fi = New FileInfo(anyvar)
                     Dim fExist As New FileInfo(sFolder + "\" + fi.Name)
                     If fExist.Exists Then
                         If MessageBox.Show("File " + sFolder + "\" + fi.Name + " exists ! Replace ?", "Error", MessageBoxButtons.OKCancel, MessageBoxIcon.None, MessageBoxDefaultButton.Button1) = DialogResult.OK Then
-                            anti = True
+                            doCopy = True
                         Else
-                            anti = False
+                            doCopy = False
                         End If
                     End If
-                    If anti Then
+                    If doCopy Then
                         Try
                             ' Clears read-only on the source of a move so the later Delete does not
                             ' fail on it.
-                            If val Then fi.Attributes = FileAttributes.Normal
+                            If move Then fi.Attributes = FileAttributes.Normal
                             fi.CopyTo(sFolder + "\" + fi.Name, True)
                             delOK = True
                         Catch e1 As Exception
@@ -662,7 +662,7 @@ Public Class Form1
                             End If
                         End Try
                         If delOK Then
-                            If val Then
+                            If move Then
                                 fi.Delete()
                                 For j As Integer = ListBox1.Items.Count - 1 To 0 Step -1
                                     ' Every row with the moved path becomes " " instead of being
